@@ -31,6 +31,14 @@ namespace IPLINKLib6
     [ComImport, Guid("24A11FAA-5834-4120-931D-B01718F62901"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     public interface _DClientIPLink
     {
+        [DispId(1)]
+        string NetworkParam { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        [DispId(2)]
+        bool Online { get; set; }
+        [DispId(3)]
+        bool CtlUpdate { get; set; }
+        [DispId(4)]
+        string ErrMessage { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
         /// <summary>
         /// Because of PreserveSig, the bool is the control's own success flag rather than a
         /// translated HRESULT, so callers must check it; a false return does not raise an
@@ -78,6 +86,21 @@ namespace IPLINKLib6
         void AboutBox();
     }
 
+    [ComImport, Guid("24A11FAA-5834-4120-931D-B01718F62901"), CoClass(typeof(IPLinkClass))]
+    public interface IPLink : _DClientIPLink, _DClientIPLinkEvents_Event
+    {
+    }
+
+    [ComVisible(false), ComEventInterface(typeof(_DClientIPLinkEvents), typeof(_DClientIPLinkEvents_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden)]
+    public interface _DClientIPLinkEvents_Event
+    {
+        event _DClientIPLinkEvents_ValueChangedEventHandler ValueChanged;
+        event _DClientIPLinkEvents_ValueBitOnEventHandler ValueBitOn;
+        event _DClientIPLinkEvents_ValueBitOffEventHandler ValueBitOff;
+        event _DClientIPLinkEvents_StateChangedEventHandler StateChanged;
+        event _DClientIPLinkEvents_ValueStateChangedEventHandler ValueStateChanged;
+    }
+
     /// <summary>
     /// The two trailing NULs end the list of source interfaces, as this attribute's string format
     /// requires; the runtime uses it to wire the control's events onto the .NET event members of
@@ -91,6 +114,19 @@ namespace IPLINKLib6
     ]
     public class IPLinkClass : _DClientIPLink, IPLink, _DClientIPLinkEvents_Event
     {
+        [DispId(1)]
+        public virtual extern string NetworkParam { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] set; }
+        [DispId(2)]
+        public virtual extern bool Online { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] set; }
+        [DispId(3)]
+        public virtual extern bool CtlUpdate { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] set; }
+        [DispId(4)]
+        public virtual extern string ErrMessage { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)] set; }
+        public virtual extern event _DClientIPLinkEvents_ValueChangedEventHandler ValueChanged;
+        public virtual extern event _DClientIPLinkEvents_ValueBitOnEventHandler ValueBitOn;
+        public virtual extern event _DClientIPLinkEvents_ValueBitOffEventHandler ValueBitOff;
+        public virtual extern event _DClientIPLinkEvents_StateChangedEventHandler StateChanged;
+        public virtual extern event _DClientIPLinkEvents_ValueStateChangedEventHandler ValueStateChanged;
         /// <summary>
         /// These members have no bodies. The runtime's COM interop implements them by forwarding to
         /// the created control, so their signatures and DispIds must stay identical to
@@ -202,6 +238,132 @@ namespace IPLINKLib6
             this.m_ValueBitOffDelegate = null;
             this.m_StateChangedDelegate = null;
             this.m_ValueStateChangedDelegate = null;
+        }
+    }
+}
+
+namespace IPLINKLib6
+{
+    /// <summary>
+    /// Connects handlers of the IPLink events to the control's connection point, one sink helper
+    /// per handler, in the way the panel browser's event provider does.
+    /// </summary>
+    internal sealed class _DClientIPLinkEvents_EventProvider : _DClientIPLinkEvents_Event, IDisposable
+    {
+        private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
+        private System.Collections.ArrayList m_aEventSinkHelpers;
+        private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
+
+        public _DClientIPLinkEvents_EventProvider(object pCpc)
+        {
+            m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)pCpc;
+        }
+
+        private void Init()
+        {
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
+            Guid tmp = typeof(_DClientIPLinkEvents).GUID;
+            m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
+            m_ConnectionPoint = pCP;
+            m_aEventSinkHelpers = new System.Collections.ArrayList();
+        }
+
+        private void Add(Action<_DClientIPLinkEvents_SinkHelper> setDelegate)
+        {
+            lock (this)
+            {
+                if (m_ConnectionPoint == null)
+                    Init();
+                _DClientIPLinkEvents_SinkHelper helper = new _DClientIPLinkEvents_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(helper, out cookie);
+                helper.m_dwCookie = cookie;
+                setDelegate(helper);
+                m_aEventSinkHelpers.Add(helper);
+            }
+        }
+
+        private void Remove(Func<_DClientIPLinkEvents_SinkHelper, Delegate> getDelegate, Delegate handler)
+        {
+            lock (this)
+            {
+                if (m_aEventSinkHelpers == null)
+                    return;
+                for (int i = 0; i < m_aEventSinkHelpers.Count; i++)
+                {
+                    _DClientIPLinkEvents_SinkHelper helper = (_DClientIPLinkEvents_SinkHelper)m_aEventSinkHelpers[i];
+                    Delegate current = getDelegate(helper);
+                    if (current != null && current.Equals(handler))
+                    {
+                        m_aEventSinkHelpers.RemoveAt(i);
+                        m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                        if (m_aEventSinkHelpers.Count == 0)
+                        {
+                            Marshal.ReleaseComObject(m_ConnectionPoint);
+                            m_ConnectionPoint = null;
+                            m_aEventSinkHelpers = null;
+                        }
+                        break;
+                    }
+                }
+            }
+        }
+
+        public event _DClientIPLinkEvents_ValueChangedEventHandler ValueChanged
+        {
+            add { Add(h => h.m_ValueChangedDelegate = value); }
+            remove { Remove(h => h.m_ValueChangedDelegate, value); }
+        }
+
+        public event _DClientIPLinkEvents_ValueBitOnEventHandler ValueBitOn
+        {
+            add { Add(h => h.m_ValueBitOnDelegate = value); }
+            remove { Remove(h => h.m_ValueBitOnDelegate, value); }
+        }
+
+        public event _DClientIPLinkEvents_ValueBitOffEventHandler ValueBitOff
+        {
+            add { Add(h => h.m_ValueBitOffDelegate = value); }
+            remove { Remove(h => h.m_ValueBitOffDelegate, value); }
+        }
+
+        public event _DClientIPLinkEvents_StateChangedEventHandler StateChanged
+        {
+            add { Add(h => h.m_StateChangedDelegate = value); }
+            remove { Remove(h => h.m_StateChangedDelegate, value); }
+        }
+
+        public event _DClientIPLinkEvents_ValueStateChangedEventHandler ValueStateChanged
+        {
+            add { Add(h => h.m_ValueStateChangedDelegate = value); }
+            remove { Remove(h => h.m_ValueStateChangedDelegate, value); }
+        }
+
+        ~_DClientIPLinkEvents_EventProvider()
+        {
+            Cleanup();
+        }
+
+        private void Cleanup()
+        {
+            try
+            {
+                if (m_ConnectionPoint != null)
+                {
+                    foreach (_DClientIPLinkEvents_SinkHelper helper in m_aEventSinkHelpers)
+                        m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                    Marshal.ReleaseComObject(m_ConnectionPoint);
+                }
+            }
+            catch (Exception)
+            {
+            }
+        }
+
+        public void Dispose()
+        {
+            Cleanup();
+            GC.SuppressFinalize(this);
         }
     }
 }

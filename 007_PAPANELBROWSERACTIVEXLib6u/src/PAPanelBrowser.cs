@@ -167,6 +167,12 @@ namespace PAPANELBROWSERACTIVEXLib6u {
     [global::System.Runtime.InteropServices.Guid("F410087A-C107-4E68-B0A7-6F973B4B9772")]
     public interface _DPAPanelBrowserActiveX {
         
+        [global::System.Runtime.InteropServices.DispIdAttribute(1)]
+        string FileName { [return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] get; [param: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] set; }
+        
+        [global::System.Runtime.InteropServices.DispIdAttribute(2)]
+        string CurrentDirectory { [return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] get; [param: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] set; }
+        
         /// <summary>
         /// Dispatch ids must match the control's type library, since calls are made through
         /// IDispatch by these numbers.
@@ -214,6 +220,48 @@ namespace PAPANELBROWSERACTIVEXLib6u {
         void PanelEvent([global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] string EventName, [global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.Struct)] object p1, [global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.Struct)] object p2);
     }
     
+    [global::System.Runtime.InteropServices.ComImportAttribute()]
+    [global::System.Runtime.InteropServices.Guid("F410087A-C107-4E68-B0A7-6F973B4B9772")]
+    [global::System.Runtime.InteropServices.CoClassAttribute(typeof(PAPanelBrowserClass))]
+    public interface PAPanelBrowser : _DPAPanelBrowserActiveX, _DPAPanelBrowserActiveXEvents_Event {
+    }
+    
+    [global::System.Runtime.InteropServices.ComVisible(false)]
+    [global::System.Runtime.InteropServices.ComEventInterfaceAttribute(typeof(_DPAPanelBrowserActiveXEvents), typeof(_DPAPanelBrowserActiveXEvents_EventProvider))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
+    public interface _DPAPanelBrowserActiveXEvents_Event {
+        
+        event _DPAPanelBrowserActiveXEvents_PanelEventEventHandler PanelEvent;
+    }
+    
+    internal sealed partial class _DPAPanelBrowserActiveXEvents_EventProvider {
+        
+        event _DPAPanelBrowserActiveXEvents_PanelEventEventHandler _DPAPanelBrowserActiveXEvents_Event.PanelEvent {
+            add { this.add_PanelEvent(value); }
+            remove { this.remove_PanelEvent(value); }
+        }
+        
+        /// <summary>
+        /// Unadvises every sink still connected and releases the connection point.
+        /// </summary>
+        ~_DPAPanelBrowserActiveXEvents_EventProvider() {
+            try {
+                global::System.Threading.Monitor.Enter(this);
+                if ((this.m_ConnectionPoint != null)) {
+                    foreach (_DPAPanelBrowserActiveXEvents_SinkHelper sinkHelperItem in this.m_aEventSinkHelpers) {
+                        this.m_ConnectionPoint.Unadvise(sinkHelperItem.m_dwCookie);
+                    }
+                    global::System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                }
+            }
+            catch (global::System.Exception) {
+            }
+            finally {
+                global::System.Threading.Monitor.Exit(this);
+            }
+        }
+    }
+    
     /// <summary>
     /// The class is flagged as licensed, so creating the control may require a runtime license.
     /// </summary>
@@ -223,6 +271,14 @@ namespace PAPANELBROWSERACTIVEXLib6u {
     [global::System.Runtime.InteropServices.ComSourceInterfacesAttribute("PAPANELBROWSERACTIVEXLib6u._DPAPanelBrowserActiveXEvents\0\0")]
     [global::System.Runtime.InteropServices.Guid("9472DF6B-EF86-443F-A3E7-2D09352BFE61")]
     public class PAPanelBrowserClass : _DPAPanelBrowserActiveX, PAPanelBrowser, _DPAPanelBrowserActiveXEvents_Event {
+        [global::System.Runtime.InteropServices.DispIdAttribute(1)]
+        public virtual extern string FileName { [return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)] get; [param: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)] set; }
+        
+        [global::System.Runtime.InteropServices.DispIdAttribute(2)]
+        public virtual extern string CurrentDirectory { [return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)] get; [param: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)] set; }
+        
+        public virtual extern event _DPAPanelBrowserActiveXEvents_PanelEventEventHandler PanelEvent;
+        
         [global::System.Runtime.InteropServices.DispIdAttribute(3)]
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern bool OpenFile([global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] string FileName);

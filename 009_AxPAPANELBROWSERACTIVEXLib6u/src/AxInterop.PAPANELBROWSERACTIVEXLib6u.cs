@@ -5,7 +5,7 @@ namespace AxPAPANELBROWSERACTIVEXLib6u
     [System.ComponentModel.DefaultEvent("PanelEvent")]
     [System.ComponentModel.DesignTimeVisible(true)]
     [System.Windows.Forms.AxHost.ClsidAttribute("{9472df6b-ef86-443f-a3e7-2d09352bfe61}")]
-    public class AxPAPanelBrowser : System.Windows.Forms.AxHost
+    public class AxPAPanelBrowser : ActiveX.AxHost
     {
         /// <summary>
         /// This stays null until AttachInterfaces runs, which happens once the host has created the
@@ -15,14 +15,14 @@ namespace AxPAPANELBROWSERACTIVEXLib6u
 
         private AxPAPanelBrowserEventMulticaster eventMulticaster;
 
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        private ActiveX.AxHost.ConnectionPointCookie cookie;
 
         public AxPAPanelBrowser() : 
                 base("9472df6b-ef86-443f-a3e7-2d09352bfe61")
         {
             // Registering AboutBox here lets the designer's About command reach the control's own
             // dialog.
-            this.SetAboutBoxDelegate(new System.Windows.Forms.AxHost.AboutBoxDelegate(AboutBox));
+            this.SetAboutBoxDelegate(new ActiveX.AxHost.AboutBoxDelegate(AboutBox));
         }
 
         /// <summary>
@@ -160,7 +160,7 @@ namespace AxPAPANELBROWSERACTIVEXLib6u
                 // The cookie connects the multicaster to the control's event interface. If this
                 // throws, the cookie stays null, PanelEvent never fires, and DetachSink's
                 // Disconnect call then fails inside its own catch.
-                this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(PAPANELBROWSERACTIVEXLib6u._DPAPanelBrowserActiveXEvents));
+                this.cookie = new ActiveX.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(PAPANELBROWSERACTIVEXLib6u._DPAPanelBrowserActiveXEvents));
             }
             catch (System.Exception)
             {

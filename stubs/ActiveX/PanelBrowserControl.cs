@@ -8,7 +8,7 @@ using System.IO;
 using System.Runtime.InteropServices;
 using System.Runtime.InteropServices.ComTypes;
 using System.Windows.Forms;
-using System.Xml.Linq;
+using System.Xml;
 using PAPANELBROWSERACTIVEXLib6u;
 
 namespace ActiveX
@@ -46,10 +46,10 @@ namespace ActiveX
         public bool OpenFile(string FileName)
         {
             string path = Path.GetFullPath(Path.Combine(CurrentDirectory, FileName.Replace('\\', Path.DirectorySeparatorChar)));
-            XElement panel;
+            XmlDocument panel = new XmlDocument();
             try
             {
-                panel = XElement.Load(path);
+                panel.Load(path);
             }
             catch (Exception ex)
             {
@@ -57,12 +57,12 @@ namespace ActiveX
             }
             Controls.Clear();
             variables.Clear();
-            foreach (XElement variable in panel.Elements("Variable"))
-                variables[(string)variable.Attribute("Name")] = (string)variable.Attribute("Value") ?? "";
-            foreach (XElement button in panel.Elements("Button"))
+            foreach (XmlElement variable in panel.SelectNodes("/Panel/Variable"))
+                variables[variable.GetAttribute("Name")] = variable.GetAttribute("Value");
+            foreach (XmlElement button in panel.SelectNodes("/Panel/Button"))
             {
-                string eventName = (string)button.Attribute("Event");
-                Button control = new Button { Text = (string)button.Attribute("Text"), AutoSize = true };
+                string eventName = button.GetAttribute("Event");
+                Button control = new Button { Text = button.GetAttribute("Text"), AutoSize = true };
                 control.Click += (sender, e) =>
                 {
                     foreach (_DPAPanelBrowserActiveXEvents sink in events.Sinks<_DPAPanelBrowserActiveXEvents>())

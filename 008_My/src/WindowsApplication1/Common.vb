@@ -128,7 +128,8 @@ Public Class Common
 
         Try
             ' Callbacks are stopped first, while the connection point still exists. The group is
-            ' then removed and its interfaces released, with the server released last.
+            ' then removed and its interfaces released, with the server released last. Only COM
+            ' objects are released; a server written in .NET is dropped like any object.
             SbUnadvise()
 
             If mviServerGroup <> 0 Then
@@ -137,22 +138,22 @@ Public Class Common
             End If
 
             If Not (mvOPCGroup Is Nothing) Then
-                iniRtn = Marshal.ReleaseComObject(mvOPCGroup)
+                If Marshal.IsComObject(mvOPCGroup) Then iniRtn = Marshal.ReleaseComObject(mvOPCGroup)
                 mvOPCGroup = Nothing
             End If
 
             If Not (mvOPCGroup2 Is Nothing) Then
-                iniRtn = Marshal.ReleaseComObject(mvOPCGroup2)
+                If Marshal.IsComObject(mvOPCGroup2) Then iniRtn = Marshal.ReleaseComObject(mvOPCGroup2)
                 mvOPCGroup2 = Nothing
             End If
 
 
             If Not (mvOPCConnPoint Is Nothing) Then
-                iniRtn = Marshal.ReleaseComObject(mvOPCConnPoint)
+                If Marshal.IsComObject(mvOPCConnPoint) Then iniRtn = Marshal.ReleaseComObject(mvOPCConnPoint)
                 mvOPCConnPoint = Nothing
             End If
 
-            iniRtn = Marshal.ReleaseComObject(mvOPCServer)
+            If Marshal.IsComObject(mvOPCServer) Then iniRtn = Marshal.ReleaseComObject(mvOPCServer)
             mvOPCServer = Nothing
 
         Catch ex As Exception
@@ -258,7 +259,7 @@ Public Class Common
 
                 ' This walks the server's unmanaged OPCITEMRESULT array one struct at a time, so
                 ' element i must match error entry temp(i).
-                resultSize = CType(resultSize.ToInt32() + Marshal.SizeOf(GetType(OPCITEMRESULT)), IntPtr)
+                resultSize = CType(resultSize.ToInt64() + Marshal.SizeOf(GetType(OPCITEMRESULT)), IntPtr)
             Next i
 
             ' The server allocates both result arrays and the caller must free them with
@@ -339,7 +340,7 @@ Public Class Common
                 pReadState.vDataValue = Nothing
                 ' This steps to the next OPCITEMSTATE in the server array, keeping it aligned with
                 ' temp(i).
-                resultSize = CType(resultSize.ToInt32() + Marshal.SizeOf(GetType(OPCITEMSTATE)), IntPtr)
+                resultSize = CType(resultSize.ToInt64() + Marshal.SizeOf(GetType(OPCITEMSTATE)), IntPtr)
             Next i
 
             ' The server allocates both result arrays and the caller must free them with

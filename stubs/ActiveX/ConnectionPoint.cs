@@ -55,11 +55,10 @@ namespace ActiveX
             throw new NotImplementedException();
         }
 
-        /// <summary>Gives this point when riid is its event interface, else null.</summary>
-        public void Find(Guid riid, ref IConnectionPoint ppCP)
+        /// <summary>This point when riid is its event interface, else null.</summary>
+        public IConnectionPoint For(Guid riid)
         {
-            if (riid == eventInterface)
-                ppCP = this;
+            return riid == eventInterface ? this : null;
         }
     }
 }

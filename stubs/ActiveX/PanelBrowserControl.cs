@@ -107,8 +107,7 @@ namespace ActiveX
 
         public void FindConnectionPoint(ref Guid riid, out IConnectionPoint ppCP)
         {
-            ppCP = null;
-            events.Find(riid, ref ppCP);
+            ppCP = events.For(riid);
         }
     }
 }

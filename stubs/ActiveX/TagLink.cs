@@ -72,13 +72,17 @@ namespace ActiveX
         {
             string reply = Request("READ " + tag);
             value = reply.StartsWith("OK ") ? ParseValue(reply.Substring(3)) : null;
-            error = reply.StartsWith("OK") ? "" : reply.Substring(Math.Min(4, reply.Length));
-            return reply.StartsWith("OK");
+            return Succeeded(reply, out error);
         }
 
         public bool Write(string tag, object value, out string error)
         {
-            string reply = Request("WRITE " + tag + "=" + FormatValue(value));
+            return Succeeded(Request("WRITE " + tag + "=" + FormatValue(value)), out error);
+        }
+
+        /// <summary>True for an "OK" answer; else error takes the message of "ERR message".</summary>
+        private static bool Succeeded(string reply, out string error)
+        {
             error = reply.StartsWith("OK") ? "" : reply.Substring(Math.Min(4, reply.Length));
             return reply.StartsWith("OK");
         }

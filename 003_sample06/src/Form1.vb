@@ -193,6 +193,9 @@ Public Class Form1
         ' 通信の停止
         AxIPLink1.CtlUpdate = False
 
+        ' Stop the switching too, so that no later tick sets the link back online.
+        Timer1.Enabled = False
+
         ' 各データの初期化
         txtReadValue.Text = ""
         lblMainState.Text = fvStatus(4)

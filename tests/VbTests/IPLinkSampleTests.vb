@@ -121,6 +121,9 @@ Public Class IPLinkSampleTests
             Find(Of TextBox)(form, "txtSubParam").Text = "127.0.0.1, 3000, 1000, 3, 5"
             Click(form, "btnConnect")
             Assert.True(WaitFor(Function() Text(form, "lblIPLinkState") = "False"))
+            Click(form, "btnDisConnect")
+            Assert.False(WaitFor(Function() Text(form, "lblIPLinkState") = "True", 6))
+            Click(form, "btnConnect")
             Assert.True(WaitFor(Function() Text(form, "lblIPLinkState") = "True", 8))
             Assert.Equal("127.0.0.1, 3000, 1000, 3, 5", Find(Of AxIPLINKLib6.AxIPLink)(form, "AxIPLink1").NetworkParam)
             Assert.True(WaitFor(Function() Text(form, "lblMainState") = "Running"))

@@ -97,13 +97,20 @@ Public Class PanelAndOpcTests
     End Sub
 
     <Fact>
-    Public Sub OpcClientChecksProgIdAndUpdateRate()
+    Public Sub OpcClientChecksProgIdAndUpdateRateAndConnectsAfterAFailedConnect()
         Using form As New WindowsApplication1.Form1()
             form.Show()
             Assert.Equal("ProgID is not set correctly", Connect(form, "", "1000", True))
             Assert.Equal("UpdateRate is not set correctly", Connect(form, "RW.SERVER32.6", "", True))
             Assert.Equal("UpdateRate set a numerical value", Connect(form, "RW.SERVER32.6", "fast", True))
             Assert.True(Find(Of Button)(form, "btnConnect").Enabled)
+            ' No data server yet: the group cannot be created.
+            Assert.Equal("Failed to Connect!!", Connect(form, "RW.SERVER32.6", "100", True))
+            Using server As New Server()
+                Assert.Null(Connect(form, "RW.SERVER32.6", "100", True))
+                Assert.True(WaitFor(Function() Text(form, "txtValue1") = "1"))
+                form.Close()
+            End Using
         End Using
     End Sub
 End Class

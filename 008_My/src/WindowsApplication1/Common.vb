@@ -82,9 +82,9 @@ Public Class Common
         Dim blResult As Boolean = True
         Dim valObj As System.Exception
 
-        ' A second call returns True without connecting again, even with a different vSrvName or
-        ' update rate.
-        If Not mvOPCServer Is Nothing Then
+        ' A call while connected returns True without connecting again, even with a different
+        ' vSrvName or update rate.
+        If FnIsConnect() = True Then
             Return blResult
         End If
 
@@ -121,16 +121,12 @@ Public Class Common
             Return blResult
         End If
 
-        ' Teardown runs only after a completed FnConnect.
-        If FnIsConnect() = False Then
-            Return blResult
-        End If
-
         Try
-            ' Callbacks are stopped first, while the connection point still exists. The group is
-            ' then removed and its interfaces released, with the server released last. Only COM
+            ' Callbacks are stopped first, while the connection point still exists; only a
+            ' completed FnConnect advised them. The group is then removed and its interfaces
+            ' released, with the server released last, also after a connect that failed. Only COM
             ' objects are released; a server written in .NET is dropped like any object.
-            SbUnadvise()
+            If FnIsConnect() = True Then SbUnadvise()
 
             If mviServerGroup <> 0 Then
                 mvOPCServer.RemoveGroup(mviServerGroup, 0)
@@ -207,12 +203,14 @@ Public Class Common
                 MsgBox(valObj.ToString())
             End If
 
+            ' A group that was created is removed again, as no callback can be advised on it.
+            If mviServerGroup <> 0 Then mvOPCServer.RemoveGroup(mviServerGroup, 0)
             mviServerGroup = 0
             blResult = False
 
         End Try
 
-        SbAdvise()
+        If blResult = True Then SbAdvise()
 
         Return blResult
 
@@ -338,6 +336,8 @@ Public Class Common
                     vQualities(i) = pReadState.wQuality
                 End If
                 pReadState.vDataValue = Nothing
+                ' The value that the server allocated in its array is freed with the array.
+                Marshal.DestroyStructure(resultSize, GetType(OPCITEMSTATE))
                 ' This steps to the next OPCITEMSTATE in the server array, keeping it aligned with
                 ' temp(i).
                 resultSize = CType(resultSize.ToInt64() + Marshal.SizeOf(GetType(OPCITEMSTATE)), IntPtr)

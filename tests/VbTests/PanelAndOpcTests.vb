@@ -2,8 +2,8 @@
 Public Class PanelAndOpcTests
 
     Private Shared Function OpenPanelSample() As sample.Form1
-        ' The program opens ..\..\sample01.xml from its folder, 008_My/src/bin/Debug.
-        Environment.CurrentDirectory = IO.Path.Combine(Server.Root, "008_My", "src", "bin", "Debug")
+        ' The program opens ..\..\sample01.xml from its folder, My/src/bin/Debug.
+        Environment.CurrentDirectory = IO.Path.Combine(Server.Root, "My", "src", "bin", "Debug")
         Dim form As New sample.Form1()
         form.Show()
         Return form

@@ -42,8 +42,7 @@ Public Class Common
                        ByVal vPwQualities() As Short, ByVal vPftTimeStamps() As OpcRcw.Da.FILETIME, ByVal vPErrors() As Integer) Implements IOPCDataCallback.OnReadComplete
 
         ' Handlers run inside the server's callback, before it returns to the server.
-        RaiseEvent ReadComplete(CType(vdwTransid, Integer), CType(vDwCount, Integer), CType(vPhClientItems, Integer()), _
-                                CType(vPvValues, Object()), CType(vPftTimeStamps, OpcRcw.Da.FILETIME()), CType(vPwQualities, Short()), CType(vPErrors, Integer()))
+        RaiseEvent ReadComplete(vdwTransid, vDwCount, vPhClientItems, vPvValues, vPftTimeStamps, vPwQualities, vPErrors)
         GC.Collect()
 
     End Sub
@@ -52,8 +51,7 @@ Public Class Common
                         ByVal vDCount As Integer, ByVal vPhClientItems() As Integer, ByVal vPvValues() As Object, _
                         ByVal vPwQualities() As Short, ByVal vPftTimeStamps() As OpcRcw.Da.FILETIME, ByVal vPErrors() As Integer) Implements IOPCDataCallback.OnDataChange
 
-        RaiseEvent DataChange(CType(vDwTransid, Integer), CType(vDCount, Integer), CType(vPhClientItems, Integer()), _
-                                CType(vPvValues, Object()), CType(vPftTimeStamps, OpcRcw.Da.FILETIME()), CType(vPwQualities, Short()), CType(vPErrors, Integer()))
+        RaiseEvent DataChange(vDwTransid, vDCount, vPhClientItems, vPvValues, vPftTimeStamps, vPwQualities, vPErrors)
         GC.Collect()
 
     End Sub
@@ -61,15 +59,14 @@ Public Class Common
     Sub OnWriteComplete(ByVal vDwTransid As Integer, ByVal vHGroup As Integer, ByVal vHrMastererr As Integer, _
                             ByVal vDwCount As Integer, ByVal vPhClientItems() As Integer, ByVal vPErrors() As Integer) Implements IOPCDataCallback.OnWriteComplete
 
-        RaiseEvent WriteComplete(CType(vDwTransid, Integer), CType(vDwCount, Integer), CType(vPhClientItems, Integer()), _
-                                CType(vPErrors, Integer()))
+        RaiseEvent WriteComplete(vDwTransid, vDwCount, vPhClientItems, vPErrors)
         GC.Collect()
 
     End Sub
 
     Sub OnCancelComplete(ByVal vDdwTransid As Integer, ByVal vHGroup As Integer) Implements IOPCDataCallback.OnCancelComplete
 
-        RaiseEvent CancelComplete(CType(vDdwTransid, Integer))
+        RaiseEvent CancelComplete(vDdwTransid)
 
     End Sub
     Function FnIsConnect() As Boolean
@@ -80,7 +77,6 @@ Public Class Common
 
     Function FnConnect(ByVal vSrvName As String, ByVal vUpdateRate As Integer) As Boolean
         Dim blResult As Boolean = True
-        Dim valObj As System.Exception
 
         ' A call while connected returns True without connecting again, even with a different
         ' vSrvName or update rate.
@@ -100,9 +96,8 @@ Public Class Common
             mvbConnect = True
 
         Catch ex As Exception
-            valObj = ex
             If mvDebugMsgFlg = True Then
-                MsgBox(valObj.ToString())
+                MsgBox(ex.ToString())
             End If
             blResult = False
 
@@ -114,8 +109,6 @@ Public Class Common
 
     Function FnDisConnect() As Boolean
         Dim blResult As Boolean = True
-        Dim iniRtn As Integer
-        Dim valObj As System.Exception
 
         If mvOPCServer Is Nothing Then
             Return blResult
@@ -134,28 +127,27 @@ Public Class Common
             End If
 
             If Not (mvOPCGroup Is Nothing) Then
-                If Marshal.IsComObject(mvOPCGroup) Then iniRtn = Marshal.ReleaseComObject(mvOPCGroup)
+                If Marshal.IsComObject(mvOPCGroup) Then Marshal.ReleaseComObject(mvOPCGroup)
                 mvOPCGroup = Nothing
             End If
 
             If Not (mvOPCGroup2 Is Nothing) Then
-                If Marshal.IsComObject(mvOPCGroup2) Then iniRtn = Marshal.ReleaseComObject(mvOPCGroup2)
+                If Marshal.IsComObject(mvOPCGroup2) Then Marshal.ReleaseComObject(mvOPCGroup2)
                 mvOPCGroup2 = Nothing
             End If
 
 
             If Not (mvOPCConnPoint Is Nothing) Then
-                If Marshal.IsComObject(mvOPCConnPoint) Then iniRtn = Marshal.ReleaseComObject(mvOPCConnPoint)
+                If Marshal.IsComObject(mvOPCConnPoint) Then Marshal.ReleaseComObject(mvOPCConnPoint)
                 mvOPCConnPoint = Nothing
             End If
 
-            If Marshal.IsComObject(mvOPCServer) Then iniRtn = Marshal.ReleaseComObject(mvOPCServer)
+            If Marshal.IsComObject(mvOPCServer) Then Marshal.ReleaseComObject(mvOPCServer)
             mvOPCServer = Nothing
 
         Catch ex As Exception
-            valObj = ex
             If mvDebugMsgFlg = True Then
-                MsgBox(valObj.ToString())
+                MsgBox(ex.ToString())
             End If
             blResult = False
 
@@ -175,7 +167,6 @@ Public Class Common
         Dim itfGuid As Guid
         Dim activeFlg As Integer
         Dim ptrNull As IntPtr = Nothing
-        Dim valObj As Exception
 
         activeFlg = 0
         LCID = &H4D2
@@ -197,10 +188,9 @@ Public Class Common
             mvOPCConnPointCntnr.FindConnectionPoint(itfGuid, mvOPCConnPoint)
 
         Catch ex As Exception
-            valObj = ex
 
             If mvDebugMsgFlg = True Then
-                MsgBox(valObj.ToString())
+                MsgBox(ex.ToString())
             End If
 
             ' A group that was created is removed again, as no callback can be advised on it.
@@ -223,17 +213,16 @@ Public Class Common
     Function FnAddItem(ByVal vItemName() As String, ByVal vClientHd() As Integer, ByRef vServerHd() As Integer) As Boolean
 
         Dim blResult As Boolean = True
-        Dim i, dim1 As Integer
-        Dim temp() As Integer
-        Dim resultSize As IntPtr
+        Dim i, itemCount As Integer
+        Dim itemErrors() As Integer
+        Dim wpCurrent As IntPtr
         Dim wpItemResult, wpItemError As IntPtr
         Dim pAddResult As OPCITEMRESULT = Nothing
-        Dim valObj As Exception
 
-        dim1 = UBound(vItemName) - LBound(vItemName) + 1
+        itemCount = UBound(vItemName) - LBound(vItemName) + 1
 
-        Dim pItemDef(dim1 - 1) As OPCITEMDEF
-        ReDim temp(dim1 - 1)
+        Dim pItemDef(itemCount - 1) As OPCITEMDEF
+        ReDim itemErrors(itemCount - 1)
         For i = LBound(vItemName) To UBound(vItemName)
             pItemDef(i).szItemID = vItemName(i)
             ' -1 is VB True, so every item is added as active.
@@ -243,21 +232,21 @@ Public Class Common
 
         Try
             mvOPCItem = mvOPCGroup
-            mvOPCItem.AddItems(dim1, pItemDef, wpItemResult, wpItemError)
+            mvOPCItem.AddItems(itemCount, pItemDef, wpItemResult, wpItemError)
 
-            Marshal.Copy(wpItemError, temp, 0, dim1)
-            resultSize = wpItemResult
+            Marshal.Copy(wpItemError, itemErrors, 0, itemCount)
+            wpCurrent = wpItemResult
             For i = LBound(vItemName) To UBound(vItemName)
-                pAddResult = Marshal.PtrToStructure(resultSize, GetType(OPCITEMRESULT))
+                pAddResult = Marshal.PtrToStructure(wpCurrent, GetType(OPCITEMRESULT))
                 ' A zero error code means the item was added. For failed items vServerHd(i) is
                 ' left unchanged, so the caller cannot tell failures apart by handle alone.
-                If temp(i) = 0 Then
+                If itemErrors(i) = 0 Then
                     vServerHd(i) = pAddResult.hServer
                 End If
 
                 ' This walks the server's unmanaged OPCITEMRESULT array one struct at a time, so
-                ' element i must match error entry temp(i).
-                resultSize = CType(resultSize.ToInt64() + Marshal.SizeOf(GetType(OPCITEMRESULT)), IntPtr)
+                ' element i must match error entry itemErrors(i).
+                wpCurrent = CType(wpCurrent.ToInt64() + Marshal.SizeOf(GetType(OPCITEMRESULT)), IntPtr)
             Next i
 
             ' The server allocates both result arrays and the caller must free them with
@@ -266,16 +255,15 @@ Public Class Common
             Marshal.FreeCoTaskMem(wpItemError)
 
         Catch ex As Exception
-            valObj = ex
             If mvDebugMsgFlg = True Then
-                MsgBox(valObj.ToString())
+                MsgBox(ex.ToString())
             End If
             blResult = False
 
         End Try
 
         Erase pItemDef
-        Erase temp
+        Erase itemErrors
 
         Return blResult
 
@@ -302,31 +290,30 @@ Public Class Common
     Function FnSyncRead(ByVal vDataSource As OPCDATASOURCE, ByVal vServerHd() As Integer, ByRef vValues() As Object, ByRef vTimeStamps() As DateTime, ByRef vQualities() As Short) As Boolean
 
         Dim blResult As Boolean = True
-        Dim i, dim1 As Integer
-        Dim temp() As Integer
-        Dim resultSize As IntPtr
+        Dim i, itemCount As Integer
+        Dim itemErrors() As Integer
+        Dim wpCurrent As IntPtr
         Dim wpItemState, wpItemError As IntPtr
         Dim pReadState As OPCITEMSTATE = Nothing
-        Dim valObj As Exception
 
-        dim1 = UBound(vServerHd) - LBound(vServerHd) + 1
-        ReDim temp(dim1 - 1)
+        itemCount = UBound(vServerHd) - LBound(vServerHd) + 1
+        ReDim itemErrors(itemCount - 1)
 
         Try
             Dim mvOPCSyncIO As IOPCSyncIO
             mvOPCSyncIO = mvOPCGroup
-            mvOPCSyncIO.Read(vDataSource, dim1, vServerHd, wpItemState, wpItemError)
+            mvOPCSyncIO.Read(vDataSource, itemCount, vServerHd, wpItemState, wpItemError)
 
-            Marshal.Copy(wpItemError, temp, 0, dim1)
+            Marshal.Copy(wpItemError, itemErrors, 0, itemCount)
 
-            resultSize = wpItemState
+            wpCurrent = wpItemState
 
             For i = LBound(vServerHd) To UBound(vServerHd)
-                pReadState = Marshal.PtrToStructure(resultSize, GetType(OPCITEMSTATE))
+                pReadState = Marshal.PtrToStructure(wpCurrent, GetType(OPCITEMSTATE))
 
                 ' Items with a nonzero error keep whatever value, timestamp and quality the
                 ' caller's arrays already held.
-                If temp(i) = 0 Then
+                If itemErrors(i) = 0 Then
                     vValues(i) = pReadState.vDataValue
                     ' dwLowDateTime is a signed Integer, so it is masked to stay unsigned. A low
                     ' word of -1 would otherwise sign-extend and subtract 1 instead of adding
@@ -337,10 +324,10 @@ Public Class Common
                 End If
                 pReadState.vDataValue = Nothing
                 ' The value that the server allocated in its array is freed with the array.
-                Marshal.DestroyStructure(resultSize, GetType(OPCITEMSTATE))
+                Marshal.DestroyStructure(wpCurrent, GetType(OPCITEMSTATE))
                 ' This steps to the next OPCITEMSTATE in the server array, keeping it aligned with
-                ' temp(i).
-                resultSize = CType(resultSize.ToInt64() + Marshal.SizeOf(GetType(OPCITEMSTATE)), IntPtr)
+                ' itemErrors(i).
+                wpCurrent = CType(wpCurrent.ToInt64() + Marshal.SizeOf(GetType(OPCITEMSTATE)), IntPtr)
             Next i
 
             ' The server allocates both result arrays and the caller must free them with
@@ -349,14 +336,13 @@ Public Class Common
             Marshal.FreeCoTaskMem(wpItemError)
 
         Catch ex As Exception
-            valObj = ex
             If mvDebugMsgFlg = True Then
-                MsgBox(valObj.ToString())
+                MsgBox(ex.ToString())
             End If
             blResult = False
         End Try
 
-        Erase temp
+        Erase itemErrors
         GC.Collect()
 
         Return blResult
@@ -365,24 +351,22 @@ Public Class Common
 
     Function FnSyncWrite(ByVal vServerHd() As Integer, ByVal vValue() As Object) As Boolean
         Dim blResult As Boolean = True
-        Dim dim1 As Integer
+        Dim itemCount As Integer
         Dim wpItemError As IntPtr
-        Dim valObj As Exception
 
-        dim1 = UBound(vServerHd) - LBound(vServerHd) + 1
+        itemCount = UBound(vServerHd) - LBound(vServerHd) + 1
 
         Try
             Dim mvOPCSyncIO As IOPCSyncIO
             mvOPCSyncIO = CType(mvOPCGroup, IOPCSyncIO)
-            mvOPCSyncIO.Write(dim1, vServerHd, vValue, wpItemError)
+            mvOPCSyncIO.Write(itemCount, vServerHd, vValue, wpItemError)
             ' True means only that Write did not throw. Per-item errors in wpItemError are freed
             ' without being examined.
             Marshal.FreeCoTaskMem(wpItemError)
 
         Catch ex As Exception
-            valObj = ex
             If mvDebugMsgFlg = True Then
-                MsgBox(valObj.ToString())
+                MsgBox(ex.ToString())
             End If
             blResult = False
 

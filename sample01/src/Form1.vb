@@ -12,7 +12,7 @@ Public Class Form1
 
         'Tagの情報を作成します。
         Dim tagpath(32) As String
-        Dim maxsize As Boolean() = New Boolean(32) {}
+        Dim actives As Boolean() = New Boolean(32) {}
         Dim errmsg
         errmsg = Nothing
 
@@ -22,7 +22,7 @@ Public Class Form1
             ' Keep the two-digit suffix, because the value handler reads the index back from the
             ' last two characters.
             tagpath(i) = "U01.F01.T" & Format(i, "00")  '<-------- 適宜変更
-            maxsize(i) = True
+            actives(i) = True
         Next
 
 
@@ -36,7 +36,7 @@ Public Class Form1
         '初期設定
         AxIPLink1.Visible = False               'ActiveXを非表示
 
-        AxIPLink1.AddTags(32, tagpath, maxsize, errmsg)    'Tagの追加
+        AxIPLink1.AddTags(32, tagpath, actives, errmsg)    'Tagの追加
 
         AxIPLink1.NetworkParam = ",3000,1000"   'Cul-come用(→ 設定:3000,待ち:1000(ms))
         AxIPLink1.Online = True                 'データリンクの実行

@@ -46,11 +46,11 @@ Public Class Form1
 	Private Sub btnWrite_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnWrite.Click
 		'Batch write
 		Dim i As Integer
-		Dim err As [Object]
+		Dim err As Object
 		err = Nothing
 
 		Dim Tagarray(4) As String
-		Dim Valarray(4) As [Object]
+		Dim Valarray(4) As Object
 
 		'Set writing data to array
 		Tagarray(0) = "U01.F01.T01"

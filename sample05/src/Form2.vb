@@ -1,7 +1,7 @@
 Public Class Form2
 
     Dim txtVal(10) As Control  '表示領域
-    Private Sub frmForm1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmForm2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim tagpath(10) As String
         Dim flag(10) As Boolean
         Dim lResult As Object

@@ -8,13 +8,13 @@ Public Class Form3
 
     '****************************************************************************
     'Name            : Form Load
-    'Function        : M/E of Form1 Load
+    'Function        : M/E of Form3 Load
     'Argument        : Name(Type)      : Contents
     '                : sender(object)  : This Display
     '                : e(EventArgs)    : Event
     'Return Value    : Nothing
     '****************************************************************************
-    Private Sub frmForm1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmForm3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
         Dim ipcAdd(10) As String
         Dim bUse(10) As Boolean

@@ -2,7 +2,7 @@ Public Class FormMain
 
     '****************************************************************************
     'Name            : Form Load
-    'Function        : M/E of Form1 Load
+    'Function        : M/E of FormMain Load
     'Argument        : Name(Type)      : Contents
     '                : sender(object)  : This Display
     '                : e(EventArgs)    : Event

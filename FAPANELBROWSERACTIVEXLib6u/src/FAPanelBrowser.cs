@@ -22,20 +22,17 @@ namespace FAPANELBROWSERACTIVEXLib6u
         public int m_dwCookie;
 
         /// <summary>
-        /// Called from COM when the panel raises an event. The parameter names differ from the
-        /// interface's EventName, p1 and p2, but the arguments are passed through to the delegate
-        /// in the same order.
+        /// Called from COM when the panel raises an event. The arguments are passed through to the
+        /// delegate in the same order.
         /// </summary>
-        public void PanelEvent(string a, object b, object c)
+        public void PanelEvent(string EventName, object p1, object p2)
         {
             // A sink with no delegate attached drops the event silently instead of throwing back
             // into the control.
             if (this.m_PanelEventDelegate != null)
             {
-                this.m_PanelEventDelegate(a, b, c);
-                return;
+                this.m_PanelEventDelegate(EventName, p1, p2);
             }
-            return;
         }
         
         /// <summary>
@@ -46,7 +43,6 @@ namespace FAPANELBROWSERACTIVEXLib6u
         {
             this.m_dwCookie = 0;
             this.m_PanelEventDelegate = null;
-            return;
         }
     }
 

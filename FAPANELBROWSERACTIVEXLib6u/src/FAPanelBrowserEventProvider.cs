@@ -8,14 +8,8 @@ namespace FAPANELBROWSERACTIVEXLib6u
 
         private void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
-            System.Guid eventsInterfaceId = new System.Guid(new byte[]
-            {
-                102, 237, 247, 106, 80, 174, 23, 70,
-                145, 113, 91, 47, 253, 201, 32, 120
-            });
-            m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out connectionPoint);
-            m_ConnectionPoint = connectionPoint;
+            System.Guid eventsInterfaceId = typeof(_DFAPanelBrowserEvents).GUID;
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out m_ConnectionPoint);
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 

@@ -261,10 +261,8 @@ namespace IPLINKLib6
 
         private void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
-            Guid tmp = typeof(_DClientIPLinkEvents).GUID;
-            m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
-            m_ConnectionPoint = pCP;
+            Guid eventsInterfaceId = typeof(_DClientIPLinkEvents).GUID;
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out m_ConnectionPoint);
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 

@@ -17,9 +17,9 @@ namespace PAPANELBROWSERACTIVEXLib6u {
         /// Called by the control through the event interface; with no delegate attached the event
         /// is ignored.
         /// </summary>
-        public void PanelEvent(string a, object b, object c) {
+        public void PanelEvent(string EventName, object p1, object p2) {
             if ((this.m_PanelEventDelegate != null)) {
-                this.m_PanelEventDelegate(a, b, c);
+                this.m_PanelEventDelegate(EventName, p1, p2);
             }
         }
         
@@ -45,30 +45,10 @@ namespace PAPANELBROWSERACTIVEXLib6u {
         private global::System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
         
         private void Init() {
-            global::System.Runtime.InteropServices.ComTypes.IConnectionPoint pCP = null;
-            global::System.Guid tmp = new global::System.Guid(new byte[] {
-                        102,
-                        83,
-                        57,
-                        162,
-                        251,
-                        108,
-                        12,
-                        72,
-                        182,
-                        29,
-                        167,
-                        244,
-                        152,
-                        5,
-                        183,
-                        62});
-            // The GUID built from the byte table above identifies the event interface whose
-            // connection point is requested from the control.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
-            // The cast only retypes the out value; a null from the lookup would make the Advise
-            // call in add_PanelEvent fail.
-            this.m_ConnectionPoint = ((global::System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            global::System.Guid eventsInterfaceId = typeof(_DPAPanelBrowserActiveXEvents).GUID;
+            // The connection point of the event interface is requested from the control; a null
+            // from the lookup would make the Advise call in add_PanelEvent fail.
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out this.m_ConnectionPoint);
             this.m_aEventSinkHelpers = new global::System.Collections.ArrayList();
         }
         
@@ -89,7 +69,7 @@ namespace PAPANELBROWSERACTIVEXLib6u {
                 // Each subscribed handler gets its own sink and its own Advise, so the control
                 // calls every sink separately for one event and each handler's cookie can be
                 // unadvised independently.
-                this.m_ConnectionPoint.Advise(((object)(helper)), out cookie);
+                this.m_ConnectionPoint.Advise(helper, out cookie);
                 // The cookie is stored before the delegate is set; a PanelEvent arriving in
                 // between finds a null delegate and is dropped by the sink's null check.
                 helper.m_dwCookie = cookie;
@@ -107,10 +87,10 @@ namespace PAPANELBROWSERACTIVEXLib6u {
                 // The list is null before the first subscription and after the last removal, so
                 // removing an unknown handler then does nothing.
                 if ((this.m_aEventSinkHelpers != null)) {
-                    int SinkHelperItemIndex = this.m_aEventSinkHelpers.Count;
+                    int SinkHelperCount = this.m_aEventSinkHelpers.Count;
                     int i = 0;
                     for (
-                    ; (i < SinkHelperItemIndex); 
+                    ; (i < SinkHelperCount); 
                     i = (i + 1)) {
                         _DPAPanelBrowserActiveXEvents_SinkHelper sinkHelperItem = ((_DPAPanelBrowserActiveXEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
                         // Handlers are matched by delegate equality and only the first match is
@@ -126,7 +106,7 @@ namespace PAPANELBROWSERACTIVEXLib6u {
                             // When other sinks were registered before this removal, the shared
                             // connection point stays alive for them; only the last sink tears it
                             // down.
-                            if ((SinkHelperItemIndex > 1)) {
+                            if ((SinkHelperCount > 1)) {
                                 break;
                             }
                             // Reached only when the removed sink was the last one: the connection

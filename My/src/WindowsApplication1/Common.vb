@@ -188,7 +188,6 @@ Public Class Common
             mvOPCConnPointCntnr.FindConnectionPoint(itfGuid, mvOPCConnPoint)
 
         Catch ex As Exception
-
             If mvDebugMsgFlg = True Then
                 MsgBox(ex.ToString())
             End If
